@@ -3,19 +3,16 @@
  * libuser32.so, where Mono looks for "user32.dll". Nothing is drawn. */
 #include <stdint.h>
 #include <stdlib.h>
-#include <string.h>
 
 #define MF_BYPOSITION 0x400
 #define BCM_SETSHIELD 0x160C
 
 /* The default window menu: Restore, Move, Size, Minimize, Maximize, a separator, Close. */
-static const int default_items[] = {0xF120, 0xF010, 0xF000, 0xF020, 0xF030, 0, 0xF060};
-#define DEFAULT_COUNT (int)(sizeof default_items / sizeof default_items[0])
+#define DEFAULT_COUNT 7
 
 typedef struct menu {
     void *hwnd;
     int count;
-    int items[DEFAULT_COUNT];
     struct menu *next;
 } menu;
 
@@ -41,7 +38,6 @@ void *GetSystemMenu(void *hwnd, int32_t revert)
             return NULL;
         m->hwnd = hwnd;
         m->count = DEFAULT_COUNT;
-        memcpy(m->items, default_items, sizeof default_items);
         m->next = menus;
         menus = m;
     }
@@ -58,7 +54,6 @@ int32_t RemoveMenu(menu *m, uint32_t position, uint32_t flags)
     if (m == NULL || !(flags & MF_BYPOSITION) || position >= (uint32_t)m->count)
         return 0;
     m->count--;
-    memmove(&m->items[position], &m->items[position + 1], (m->count - position) * sizeof m->items[0]);
     return 1;
 }
 
