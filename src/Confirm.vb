@@ -56,7 +56,7 @@ Public Class Confirm
         ' on.
         button.FlatStyle = FlatStyle.System
         Dim hwnd As New HandleRef(button, button.Handle)
-        Dim result As IntPtr = SendMessage(hwnd, BCM_SETSHIELD, New IntPtr(0), New IntPtr(1))
+        SendMessage(hwnd, BCM_SETSHIELD, IntPtr.Zero, New IntPtr(1))
     End Sub
 
     <DllImport("user32.dll")>
