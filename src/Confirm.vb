@@ -24,7 +24,7 @@ Public Class Confirm
     ''' always let through so the dialog cannot block it.
     ''' </summary>
     Private Sub ClosingDialog_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If (e.CloseReason = CloseReason.WindowsShutDown) = False Then
+        If e.CloseReason <> CloseReason.WindowsShutDown Then
             If canclose = False Then
                 e.Cancel = True
             End If
