@@ -23,7 +23,7 @@ Public Class Confirm
     ''' Alt+F4 and other closes are refused unless a button was clicked, but a Windows shutdown is
     ''' always let through so the dialog cannot block it.
     ''' </summary>
-    Private Sub ClosingDialog_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Confirm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason <> CloseReason.WindowsShutDown Then
             If canclose = False Then
                 e.Cancel = True
@@ -33,7 +33,7 @@ Public Class Confirm
         End If
     End Sub
 
-    Private Sub ClosingDialog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Confirm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Remove Close (x) button
         Call SysMenuOptions.RemoveCloseButton(Me)
         If IsAdmin() = False Then
