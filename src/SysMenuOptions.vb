@@ -1,5 +1,4 @@
 Imports System.Runtime.InteropServices
-Imports KillFileExt.SysMenuOptions
 
 Public NotInheritable Class SysMenuOptions
     ''' <summary>
